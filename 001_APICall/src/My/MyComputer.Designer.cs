@@ -1,0 +1,13 @@
+namespace APICall.My {
+    [global::System.ComponentModel.EditorBrowsableAttribute(global::System.ComponentModel.EditorBrowsableState.Never)]
+    
+    internal class MyComputer : global::Microsoft.VisualBasic.MyServices.MyComputer {
+        [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
+        public MyComputer() {
+        }
+        
+        [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
+        private void __ENCHiddenRefresh() {
+        }
+    }
+}

@@ -1,0 +1,46 @@
+using System;
+using System.ComponentModel;
+using System.ComponentModel.Design;
+using System.Workflow.ComponentModel.Compiler;
+using System.Workflow.ComponentModel.Serialization;
+using System.Workflow.ComponentModel;
+using System.Workflow.ComponentModel.Design;
+using System.Workflow.Runtime;
+using System.Workflow.Activities;
+using System.Workflow.Activities.Rules;
+namespace WorkFlow1
+{
+	/// <summary>
+	/// Description for MySequential.
+	/// </summary>
+	public class MySequential : SequentialWorkflow
+	{
+		public MySequential()
+		{
+			// This runs on every construction, so each instance starts with Commented set and
+			// DynamicUpdateCondition cleared.
+			InitializeComponent();
+		}
+
+		private void MyCode1(object sender, EventArgs e)
+		{
+		    Console.WriteLine("I am code1");
+        }
+		
+		
+		#region Workflow Designer generated code
+
+
+		/// <summary>
+		/// The DebuggerNonUserCode attribute makes the debugger step over this method, so
+		/// breakpoints here may not be hit with Just My Code on.
+		/// </summary>
+		[System.Diagnostics.DebuggerNonUserCode]
+		private void InitializeComponent()
+		{
+			this.Commented = true;
+		    this.DynamicUpdateCondition = null;
+		}
+		#endregion
+	}
+}

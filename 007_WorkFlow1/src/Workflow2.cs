@@ -1,0 +1,28 @@
+using System;
+using System.ComponentModel.Design;
+using System.Workflow.Activities;
+using System.Workflow.ComponentModel;
+using System.Workflow.ComponentModel.Compiler;
+using System.Workflow.ComponentModel.Design;
+using System.Workflow.ComponentModel.Serialization;
+using System.Workflow.Runtime;
+using System.Workflow.Activities.Rules;
+
+
+namespace WorkFlow1 {
+    /// <summary>
+    /// No InitializeComponent runs here, so every workflow property keeps its default.
+    /// </summary>
+    public class Workflow2 : SequentialWorkflow {
+        
+        public Workflow2() {
+        }
+        
+        /// <summary>
+        /// The sender and EventArgs signature matches EventHandler.
+        /// </summary>
+        private void xxx(object sender, EventArgs e) {
+            Console.WriteLine("sss");
+        }
+    }
+}

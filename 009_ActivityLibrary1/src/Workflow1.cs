@@ -1,0 +1,42 @@
+namespace ActivityLibrary1
+{
+    using System;
+    using System.Workflow.Activities;
+    using System.Workflow.ComponentModel;
+    using System.Workflow.ComponentModel.Design;
+    using System.Workflow.ComponentModel.Compiler;
+    
+    
+    [System.Workflow.ComponentModel.WorkflowMarkupSourceAttribute("C:\\WorkFlow\\WorkFlowXAMLSample\\ActivityLibrary1\\Workflow1.xoml", "25B9170F8D1648E7C72A8BBF4F3E5606" +
+        "")]
+    public class Workflow1 : SequentialWorkflow
+    {
+        private Code code1;
+
+        /// <summary>
+        /// Builds the activity tree at construction.
+        /// </summary>
+        public Workflow1()
+        {
+            InitializeComponent();
+        }
+
+        private void ssss(object sender, EventArgs e) {
+            Console.WriteLine("sss");
+        }
+
+        /// <summary>
+        /// Adds code1 as the workflow's only child activity, so running the workflow runs exactly
+        /// one step, which calls ssss.
+        /// </summary>
+        private void InitializeComponent()
+        {
+            this.code1 = new Code();
+            this.code1.ID = "code1";
+            this.code1.ExecuteCode += new EventHandler(this.ssss);
+            this.Activities.Add(this.code1);
+            this.DynamicUpdateCondition = null;
+            this.ID = "Workflow1";
+        }
+    }
+}
