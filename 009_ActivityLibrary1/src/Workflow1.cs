@@ -3,8 +3,6 @@ namespace ActivityLibrary1
     using System;
     using System.Workflow.Activities;
     using System.Workflow.ComponentModel;
-    using System.Workflow.ComponentModel.Design;
-    using System.Workflow.ComponentModel.Compiler;
     
     
     [System.Workflow.ComponentModel.WorkflowMarkupSourceAttribute("C:\\WorkFlow\\WorkFlowXAMLSample\\ActivityLibrary1\\Workflow1.xoml", "25B9170F8D1648E7C72A8BBF4F3E5606" +

@@ -55,5 +55,11 @@ namespace APICall.My {
             this.EnableVisualStyles = true;
             this.ShutdownStyle = global::Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses;
         }
+
+        [global::System.Diagnostics.DebuggerStepThroughAttribute()]
+        protected override void OnCreateMainForm()
+        {
+            this.MainForm = new global::System.Windows.Forms.Form();
+        }
     }
 }

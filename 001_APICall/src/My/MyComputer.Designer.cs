@@ -1,7 +1,7 @@
 namespace APICall.My {
     [global::System.ComponentModel.EditorBrowsableAttribute(global::System.ComponentModel.EditorBrowsableState.Never)]
     
-    internal class MyComputer : global::Microsoft.VisualBasic.MyServices.MyComputer {
+    internal class MyComputer : global::Microsoft.VisualBasic.Devices.Computer {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         public MyComputer() {
         }

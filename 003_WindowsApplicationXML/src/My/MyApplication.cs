@@ -27,7 +27,7 @@ namespace WindowsApplicationXML.My {
         [global::System.Diagnostics.DebuggerHiddenAttribute()]
         [global::System.STAThreadAttribute()]
         internal static void Main(string[] Args) {
-            global::WindowsApplicationXML.My.MyProject.Application.Run();
+            global::WindowsApplicationXML.My.MyProject.Application.Run(Args);
         }
     }
 }

@@ -1,0 +1,8 @@
+namespace WindowsApplicationXML {
+    public class FrmWindowsXML : global::System.Windows.Forms.Form {
+        public FrmWindowsXML() {
+            this.Name = "FrmWindowsXML";
+            this.Text = "FrmWindowsXML";
+        }
+    }
+}
