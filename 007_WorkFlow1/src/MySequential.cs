@@ -9,11 +9,11 @@ namespace WorkFlow1
 	/// <summary>
 	/// Description for MySequential.
 	/// </summary>
-	public class MySequential : SequentialWorkflow
+	public class MySequential : SequentialWorkflowActivity
 	{
 		public MySequential()
 		{
-			// This runs on every construction, so each instance starts with Commented set and
+			// This runs on every construction, so each instance starts disabled, with
 			// DynamicUpdateCondition cleared.
 			InitializeComponent();
 		}
@@ -34,7 +34,7 @@ namespace WorkFlow1
 		[System.Diagnostics.DebuggerNonUserCode]
 		private void InitializeComponent()
 		{
-			this.Commented = true;
+			this.Enabled = false;
 		    this.DynamicUpdateCondition = null;
 		}
 		#endregion

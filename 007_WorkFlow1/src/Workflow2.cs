@@ -9,7 +9,7 @@ namespace WorkFlow1 {
     /// <summary>
     /// No InitializeComponent runs here, so every workflow property keeps its default.
     /// </summary>
-    public class Workflow2 : SequentialWorkflow {
+    public class Workflow2 : SequentialWorkflowActivity {
         
         public Workflow2() {
         }

@@ -5,11 +5,11 @@ namespace ActivityLibrary1
     using System.Workflow.ComponentModel;
     
     
-    [System.Workflow.ComponentModel.WorkflowMarkupSourceAttribute("C:\\WorkFlow\\WorkFlowXAMLSample\\ActivityLibrary1\\Workflow1.xoml", "25B9170F8D1648E7C72A8BBF4F3E5606" +
+    [System.Workflow.ComponentModel.Compiler.WorkflowMarkupSourceAttribute("C:\\WorkFlow\\WorkFlowXAMLSample\\ActivityLibrary1\\Workflow1.xoml", "25B9170F8D1648E7C72A8BBF4F3E5606" +
         "")]
-    public class Workflow1 : SequentialWorkflow
+    public class Workflow1 : SequentialWorkflowActivity
     {
-        private Code code1;
+        private CodeActivity code1;
 
         /// <summary>
         /// Builds the activity tree at construction.
@@ -29,12 +29,12 @@ namespace ActivityLibrary1
         /// </summary>
         private void InitializeComponent()
         {
-            this.code1 = new Code();
-            this.code1.ID = "code1";
+            this.code1 = new CodeActivity();
+            this.code1.Name = "code1";
             this.code1.ExecuteCode += new EventHandler(this.ssss);
             this.Activities.Add(this.code1);
             this.DynamicUpdateCondition = null;
-            this.ID = "Workflow1";
+            this.Name = "Workflow1";
         }
     }
 }

@@ -3,9 +3,9 @@ namespace WorkflowLibrary1 {
     using System.Workflow.Activities;
     
     
-    [System.Workflow.ComponentModel.WorkflowMarkupSourceAttribute("C:\\WorkFlow\\WorkFlowXAMLSample\\WorkflowLibrary1\\Workflow1.xoml", "F4AF8950D06F3CF76B40FE9CF01F252E")]
-    public sealed class Workflow1 : SequentialWorkflow {
-        private Code code1;
+    [System.Workflow.ComponentModel.Compiler.WorkflowMarkupSourceAttribute("C:\\WorkFlow\\WorkFlowXAMLSample\\WorkflowLibrary1\\Workflow1.xoml", "F4AF8950D06F3CF76B40FE9CF01F252E")]
+    public sealed class Workflow1 : SequentialWorkflowActivity {
+        private CodeActivity code1;
         
         /// <summary>
         /// Runs when the code activity executes.
@@ -23,12 +23,12 @@ namespace WorkflowLibrary1 {
         /// step; the handler runs when the workflow executes it.
         /// </summary>
         private void InitializeComponent() {
-            code1 = new Code();
-            code1.ID = "code1";
+            code1 = new CodeActivity();
+            code1.Name = "code1";
             code1.ExecuteCode += new EventHandler(code1_ExecuteCode);
             Activities.Add(code1);
             DynamicUpdateCondition = null;
-            ID = "Workflow1";
+            Name = "Workflow1";
         }
     }
 }

@@ -1,11 +1,10 @@
-// Stand-in for the workflow runtime (Windows Workflow Foundation), which Mono lacks, with the names the
-// workflow parts use and only the members they and examples/WorkflowHost call. It does the real work: a
-// sequential workflow runs its child activities in order, a Code activity raises ExecuteCode, and a
-// commented activity is skipped.
+// Stand-in for the workflow runtime (Windows Workflow Foundation), which Mono lacks, with only the members
+// the workflow parts and examples/WorkflowHost call. It does the real work: a sequential workflow runs its
+// child activities in order, a code activity raises ExecuteCode, and a disabled activity is skipped.
 using System;
 using System.Collections.Generic;
 
-namespace System.Workflow.ComponentModel
+namespace System.Workflow.ComponentModel.Compiler
 {
     [AttributeUsage(AttributeTargets.Class)]
     public sealed class WorkflowMarkupSourceAttribute : Attribute
@@ -14,16 +13,19 @@ namespace System.Workflow.ComponentModel
         {
         }
     }
+}
 
+namespace System.Workflow.ComponentModel
+{
     public abstract class Activity
     {
-        public string ID { get; set; }
+        public string Name { get; set; }
 
-        public bool Commented { get; set; }
+        public bool Enabled { get; set; } = true;
 
         internal void Run()
         {
-            if (!Commented)
+            if (Enabled)
                 Execute();
         }
 
@@ -35,7 +37,7 @@ namespace System.Workflow.Activities
 {
     using System.Workflow.ComponentModel;
 
-    public class Code : Activity
+    public class CodeActivity : Activity
     {
         public event EventHandler ExecuteCode;
 
@@ -46,7 +48,7 @@ namespace System.Workflow.Activities
         }
     }
 
-    public class SequentialWorkflow : Activity
+    public class SequentialWorkflowActivity : Activity
     {
         private readonly List<Activity> activities = new List<Activity>();
 
