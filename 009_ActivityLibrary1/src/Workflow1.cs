@@ -19,19 +19,19 @@ namespace ActivityLibrary1
             InitializeComponent();
         }
 
-        private void ssss(object sender, EventArgs e) {
+        private void code1_ExecuteCode(object sender, EventArgs e) {
             Console.WriteLine("sss");
         }
 
         /// <summary>
         /// Adds code1 as the workflow's only child activity, so running the workflow runs exactly
-        /// one step, which calls ssss.
+        /// one step, which calls code1_ExecuteCode.
         /// </summary>
         private void InitializeComponent()
         {
             this.code1 = new CodeActivity();
             this.code1.Name = "code1";
-            this.code1.ExecuteCode += new EventHandler(this.ssss);
+            this.code1.ExecuteCode += new EventHandler(this.code1_ExecuteCode);
             this.Activities.Add(this.code1);
             this.DynamicUpdateCondition = null;
             this.Name = "Workflow1";
