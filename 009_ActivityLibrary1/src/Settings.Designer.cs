@@ -11,12 +11,10 @@ namespace ActivityLibrary1 {
         /// </summary>
         public static Settings DefaultInstance {
             get {
-                bool newInstanceRequired = (m_DefaultInstance == null);
-                if (newInstanceRequired) {
+                if (m_DefaultInstance == null) {
                     global::System.Threading.Monitor.Enter(m_SyncObject);
                     try {
-                        newInstanceRequired = (m_DefaultInstance == null);
-                        if (newInstanceRequired) {
+                        if (m_DefaultInstance == null) {
                             m_DefaultInstance = new Settings();
                         }
                     } finally {
