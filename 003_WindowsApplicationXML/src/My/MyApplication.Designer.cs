@@ -8,8 +8,7 @@ namespace WindowsApplicationXML.My {
         }
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private static void __ENCIterate() {
-            int index;
-            index = 0;
+            int index = 0;
             while ((index < __ENCList.Count)) {
                 global::System.WeakReference current = (global::System.WeakReference)__ENCList[index];
                 if (current.IsAlive) {
